@@ -22,7 +22,7 @@ Public Class MainForm
     End Enum
 
     Public Function setEvent(ByVal txt)
-        Dim Data As Date = Now.ToString("yy-MM-dd HH:mm:ss")
+        Dim Data As String = Now.ToString("yy-MM-dd HH:mm:ss")
         eventloggerbox.Text += (vbCrLf & "[" & Data & "] - ") + txt
 
         eventloggerbox.SelectionStart = eventloggerbox.Text.Length
