@@ -69,6 +69,7 @@ Public Class MainForm
         Dim intFiles As Integer = allfiles.Count
         Dim intFilesOk As Integer = 0
         Dim intFilesFail As Integer = 0
+        Dim producedfiles As New List(Of String)
 
         For Each file As String In allfiles
             Dim fLength As Long = If(IO.File.Exists(file), New IO.FileInfo(file).Length, 0)
@@ -144,6 +145,7 @@ Public Class MainForm
 
                 fsInput.Close()
                 fsOutput.Close()
+                producedfiles.Add(fsOutput.Name)
 
                 Dim txt As String = vbCrLf
                 If Path.GetExtension(file) = fileFormat Then
@@ -207,7 +209,7 @@ Public Class MainForm
         Dim TotProcessed As Integer = intFilesOk + intFilesFail
         setEvent(TotProcessed.ToString & " su " & intFiles.ToString & " Elaborati. (" & intFilesOk.ToString & " criptati e " & intFilesFail.ToString & " decriptati)")
         'Save old list
-        oldlistfiles = allfiles
+        oldlistfiles = producedfiles
         allfiles.Clear()
         OriginFile.Text = ""
         rimuovi.Text = "Rimuovi file"

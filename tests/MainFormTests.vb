@@ -145,6 +145,35 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
+    Public Sub CtrlZReversesTheLastRun()
+        Dim a As String = NewFile("a.txt", "uno")
+        Dim b As String = NewFile("b.txt", "due")
+        Using f As MainForm = Start()
+            Drop(f, a, b)
+            Esegui(f, "p")
+            Assert.True(File.Exists(a & ".sbcf") AndAlso File.Exists(b & ".sbcf"))
+
+            'Ctrl+Z, as the window's keys reach the hidden menu's item, with the password typed again.
+            Dim processCmdKey As MethodInfo = GetType(Control).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim ctrlZ As Object() = {Message.Create(f.pass2.Handle, &H100, New IntPtr(Keys.Z), IntPtr.Zero), Keys.Control Or Keys.Z}
+            f.pass1.Text = "p"
+            f.pass2.Text = "p"
+            processCmdKey.Invoke(f.pass2, ctrlZ)
+            Assert.Contains("Inverto operazione", f.eventloggerbox.Text)
+            Assert.Equal("uno", File.ReadAllText(a))
+            Assert.Equal("due", File.ReadAllText(b))
+            Assert.False(File.Exists(a & ".sbcf") OrElse File.Exists(b & ".sbcf"))
+
+            'And back again, after a decryption.
+            f.pass1.Text = "p"
+            f.pass2.Text = "p"
+            processCmdKey.Invoke(f.pass2, ctrlZ)
+            Assert.True(File.Exists(a & ".sbcf") AndAlso File.Exists(b & ".sbcf"))
+            Assert.False(File.Exists(a) OrElse File.Exists(b))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PasswordReminderShowsOnlyOnce()
         JallaVel.My.Settings.firstUse = 0
         Using f As MainForm = Start()
