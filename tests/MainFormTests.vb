@@ -19,12 +19,21 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub StartGreetsWithTheTime()
-        Using f As MainForm = Start(keepCommandLine:=True)
-            Dim greeting As Match = Regex.Match(f.eventloggerbox.Text, "^\r\n\[(.{17})\] - Ciao!$")
-            Assert.True(greeting.Success, f.eventloggerbox.Text)
-            Dim at As Date = Date.ParseExact(greeting.Groups(1).Value, "yy-MM-dd HH:mm:ss", Nothing)
-            Assert.InRange(at, Now.AddMinutes(-1), Now)
+        'The program's own start: the My application opens MainForm; a timer reads its log and closes it.
+        Dim log As String = Nothing
+        Using hand As New Timer With {.Interval = 200}
+            AddHandler hand.Tick, Sub()
+                                      Dim f As MainForm = Application.OpenForms.OfType(Of MainForm)().Single()
+                                      log = f.eventloggerbox.Text
+                                      f.Close()
+                                  End Sub
+            hand.Start()
+            JallaVel.My.Application.Run({})
         End Using
+        Dim greeting As Match = Regex.Match(log, "^\r\n\[(.{17})\] - Ciao!$")
+        Assert.True(greeting.Success, log)
+        Dim at As Date = Date.ParseExact(greeting.Groups(1).Value, "yy-MM-dd HH:mm:ss", Nothing)
+        Assert.InRange(at, Now.AddMinutes(-1), Now)
     End Sub
 
     <Fact>
