@@ -82,6 +82,9 @@ Public Class MainForm
                 End If
             End If
 
+            fsInput = Nothing
+            fsOutput = Nothing
+            cryptoAct = Nothing
             Try
                 '... wrap the input file in a FileStream object.
                 fsInput = New FileStream(file, FileMode.Open, FileAccess.Read)
@@ -180,8 +183,8 @@ Public Class MainForm
                     MsgBox("File non trovato")
                 End If
             Catch ex As Exception
-                fsInput.Close()
-                fsOutput.Close()
+                fsInput?.Close()
+                fsOutput?.Close()
 
                 If cryptoAct = CryptoAction.ActionDecrypt Then
                     Dim fsDel As New IO.FileInfo(fsOutput.Name)
@@ -194,8 +197,10 @@ Public Class MainForm
                         MsgBox("Password errata")
                     End If
                 Else
-                    Dim fsDel As New IO.FileInfo(fsOutput.Name)
-                    fsDel.Delete()
+                    If fsOutput IsNot Nothing Then
+                        Dim fsDel As New IO.FileInfo(fsOutput.Name)
+                        fsDel.Delete()
+                    End If
                     pbStatus.Value = 0
                     pass1.Text = ""
                     pass2.Text = ""
@@ -276,7 +281,7 @@ Public Class MainForm
         AddHandler SfogliaToolStripMenuItem.Click, AddressOf browse_Click
         setEvent("Ciao!")
         Try
-            Dim vbparam As String = Command() 'command parameter
+            Dim vbparam As String = Command().Trim(""""c) 'command parameter, without the quotes around a path with spaces
             If vbparam.Length > 0 Then
                 allfiles.Add(vbparam)
                 OriginFile.Text += System.IO.Path.GetFileName(vbparam) & ", "
@@ -327,9 +332,9 @@ Public Class MainForm
     End Sub
 
     Private Sub AnnullaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnnullaToolStripMenuItem.Click
-        allfiles = oldlistfiles
         setEvent("Inverto operazione")
         If pass1.Text = pass2.Text Then
+            allfiles = oldlistfiles
             Dim bytKey() As Byte
             Dim bytIV() As Byte
 

@@ -1,5 +1,8 @@
 Imports System.Reflection
 
+'One test at a time: they share the window's settings and the display.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 'What the tests share: a temporary folder for each test, the window as the program shows it,
 'and a hand that answers the modal boxes a job shows.
 Friend Module Helpers

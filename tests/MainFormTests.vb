@@ -39,7 +39,8 @@ Public Class MainFormTests
     <Fact>
     Public Sub OpenWithPutsTheCommandLineInTheList()
         Using f As MainForm = Start(keepCommandLine:=True)
-            Assert.Equal(Path.GetFileName(Command()) & ", ", f.OriginFile.Text)
+            'The runner's command line names its quoted path alone.
+            Assert.Equal("JallaVel.Tests.dll, ", f.OriginFile.Text)
             Assert.Equal("Rimuovi 1 file", f.rimuovi.Text)
             Assert.True(f.Go.Enabled)
         End Using
@@ -118,6 +119,16 @@ Public Class MainFormTests
     Public Sub EseguiErrors()
         Dim plain As String = NewFile("a.txt", "testo segreto")
         Using f As MainForm = Start()
+            'A file that can't be opened, such as a dropped folder, first in the list and after one that was decrypted.
+            Drop(f, dir)
+            Esegui(f, "p")
+            Drop(f, plain)
+            Esegui(f, "p")
+            Drop(f, plain & ".sbcf", dir)
+            Esegui(f, "p")
+            Assert.EndsWith(Path.GetFileName(dir) & " File non valido", f.eventloggerbox.Lines.Reverse().ElementAt(1))
+            Assert.Equal("testo segreto", File.ReadAllText(plain))
+
             'The two passwords differ: nothing is done.
             Drop(f, plain)
             f.pass1.Text = "p"
@@ -179,6 +190,13 @@ Public Class MainFormTests
             processCmdKey.Invoke(f.pass2, ctrlZ)
             Assert.True(File.Exists(a & ".sbcf") AndAlso File.Exists(b & ".sbcf"))
             Assert.False(File.Exists(a) OrElse File.Exists(b))
+
+            'Ctrl+Z with passwords that differ leaves the list as it was.
+            f.pass1.Text = "p"
+            f.pass2.Text = "q"
+            Answering(Sub() processCmdKey.Invoke(f.pass2, ctrlZ), "OK")
+            Esegui(f, "p")
+            Assert.True(File.Exists(a & ".sbcf") AndAlso File.Exists(b & ".sbcf"))
         End Using
     End Sub
 
