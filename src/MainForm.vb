@@ -48,13 +48,13 @@ Public Class MainForm
             Dim keySz = 31
             Dim bytKey(keySz) As Byte
             For i As Integer = 0 To keySz
-                bytKey(i) = CType(bytResult(i), Byte)
+                bytKey(i) = bytResult(i)
             Next 'i
             Return bytKey
         Else
             'byteIV is other half +16
             For i As Integer = 32 To 47
-                bytIV(i - 32) = CType(bytResult(i), Byte)
+                bytIV(i - 32) = bytResult(i)
             Next i
             Return bytIV
         End If
@@ -139,7 +139,7 @@ Public Class MainForm
                 While lngBytesProcessed < lngFileLength
                     intBytesInCurrentBlock = fsInput.Read(bytBuffer, 0, 4096)
                     ObjCryptoStream.Write(bytBuffer, 0, intBytesInCurrentBlock)
-                    lngBytesProcessed = lngBytesProcessed + CLng(intBytesInCurrentBlock)
+                    lngBytesProcessed = lngBytesProcessed + intBytesInCurrentBlock
 
                     pbStatus.Value = (lngBytesProcessed / lngFileLength) * 100
                 End While
@@ -150,7 +150,6 @@ Public Class MainForm
                 fsOutput.Close()
                 producedfiles.Add(fsOutput.Name)
 
-                Dim txt As String = vbCrLf
                 If Path.GetExtension(file) = fileFormat Then
                     Dim delFile As IO.FileInfo = New IO.FileInfo(file)
                     delFile.Delete()
