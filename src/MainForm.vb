@@ -293,7 +293,7 @@ Public Class MainForm
         End Try
     End Sub
 
-    Private Sub Form1_DragDrop(sender As Object, e As DragEventArgs) Handles Me.DragDrop
+    Private Sub MainForm_DragDrop(sender As Object, e As DragEventArgs) Handles Me.DragDrop
 
         Dim s() As String = e.Data.GetData(DataFormats.FileDrop)
 
@@ -308,7 +308,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub Form1_DragEnter(sender As Object, e As DragEventArgs) Handles Me.DragEnter
+    Private Sub MainForm_DragEnter(sender As Object, e As DragEventArgs) Handles Me.DragEnter
 
 
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
