@@ -11,7 +11,7 @@ Public Class MainForm
     Private fsOutput As FileStream
     Dim oldlistfiles As New List(Of String)
     Dim allfiles As New List(Of String)
-    Dim offme As Integer = 0
+    Dim showErrorBox As Integer = 0
     Dim fileFormat As String = ".sbcf"
     Dim fileHeader As String = "EE"
     Private Enum CryptoAction
@@ -178,7 +178,7 @@ Public Class MainForm
 
             Catch ex As Exception When Err.Number = 53 'Error file not found
                 setEvent(System.IO.Path.GetFileName(file) & " File non trovato")
-                If offme = 1 Then
+                If showErrorBox = 1 Then
                     MsgBox("File non trovato")
                 End If
             Catch ex As Exception
@@ -192,7 +192,7 @@ Public Class MainForm
                     pass1.Text = ""
                     pass2.Text = ""
                     setEvent(System.IO.Path.GetFileName(file) & " Password errata")
-                    If offme = 1 Then
+                    If showErrorBox = 1 Then
                         MsgBox("Password errata")
                     End If
                 Else
@@ -204,7 +204,7 @@ Public Class MainForm
                     pass1.Text = ""
                     pass2.Text = ""
                     setEvent(System.IO.Path.GetFileName(file) & " File non valido")
-                    If offme = 1 Then
+                    If showErrorBox = 1 Then
                         MsgBox("File non valido")
                     End If
                 End If
